@@ -171,7 +171,8 @@ Module RegFnc
                                               False)
 
         rc.username = CStr(key.GetValue("u" & slotStr))
-        rc.password = CStr(key.GetValue("p" & slotStr))
+        ' A connection saved without its password comes back with an empty one, which Save can write.
+        rc.password = CStr(key.GetValue("p" & slotStr, ""))
         rc.database = CStr(key.GetValue("d" & slotStr))
         key.Close()
 
