@@ -2,7 +2,7 @@ Imports System.Linq
 
 ''' <summary>
 ''' The jobs that talk to the stand-in server (stubs/start-db.sh must be running). Each test puts
-''' in the rows it reads. The trial allows ten Refresh clicks in a process: these take three.
+''' in the rows it reads. The trial allows ten Refresh clicks in a process: these take four, and one more that the test counts itself.
 ''' </summary>
 Public Class DatabaseTests
 
@@ -78,6 +78,16 @@ Public Class DatabaseTests
         Dim main As MainForm = Connect("queryplan", "queryplan")
         Refresh(main, "upper(sql_text) like '%QPTEST REFRESH%' AND " & lastHour & " order by buffer_gets desc")
         Dim shown As List(Of CursorInfo) = Rows(main)
+
+        Sql("DELETE FROM v$sql WHERE sql_text = @p0; INSERT INTO v$sql (sql_text) SELECT @p0 FROM generate_series(1, 31)", "select 'QPTEST MANY' from dual")
+        main.tbWhere.Text = "sql_text like '%QPTEST MANY%'"
+        Assert.Equal({"Warning"}, Answering(Sub() main.btRefresh.PerformClick()))
+        Assert.Equal(30, main.pnInfo.Controls.Count)
+
+        Dim clicks As Short = GlobItems.CountRefreshClicked
+        GlobItems.CountRefreshClicked = 10
+        Assert.Equal({"Trial Limitation Message"}, Answering(Sub() main.btRefresh.PerformClick()))
+        GlobItems.CountRefreshClicked = clicks
         main.Close()
 
         Assert.Equal({"select 'QPTEST REFRESH' b from dual", "select 'QPTEST REFRESH' a from dual"}, shown.Select(Function(row) row.SQLText))
@@ -90,17 +100,18 @@ Public Class DatabaseTests
             Sql("DELETE FROM " & table & " WHERE address = decode('C0FFEE01', 'hex')")
         Next
         Sql("DELETE FROM dba_tables WHERE owner = 'QP'; DELETE FROM dba_indexes WHERE owner = 'QP'")
-        Dim cursor As String = "INSERT INTO {0} VALUES (decode('C0FFEE01', 'hex'), 4242, {1})"
-        Sql(String.Format(cursor.Replace("VALUES", "(address, hash_value, sql_text, child_number, executions) VALUES"), "v$sql", "@p0, 0, 1"), "select /* QPTEST PLAN */ e.name from emp e, dept d where e.dept = d.id")
+        Dim pieces As String() = {"select /* QPTEST PLAN */ e.name ", "from emp e, dept d ", "where e.dept = d.id"}
+        Sql("INSERT INTO v$sql (address, hash_value, child_number, sql_text, executions) VALUES (decode('C0FFEE01', 'hex'), 4242, 0, @p0, 1)", String.Concat(pieces))
         For Each piece As Integer In {2, 0, 1}
-            Sql(String.Format(cursor, "v$sqltext", "@p0, @p1"), piece, {"select /* QPTEST PLAN */ e.name ", "from emp e, dept d ", "where e.dept = d.id"}(piece))
+            Sql("INSERT INTO v$sqltext VALUES (decode('C0FFEE01', 'hex'), 4242, @p0, @p1)", piece, pieces(piece))
         Next
-        Dim planStep As String = String.Format(cursor.Replace("VALUES", "(address, hash_value, child_number, id, parent_id, operation, options, object_owner, object_name, optimizer, position, cost, cardinality, bytes, filter_predicates) VALUES"), "v$sql_plan", "0, {0}")
-        Sql(String.Format(planStep, "0, NULL, 'SELECT STATEMENT', NULL, NULL, NULL, 'ALL_ROWS', 5, 5, NULL, NULL, NULL"))
-        Sql(String.Format(planStep, "1, 0, 'HASH JOIN', NULL, NULL, NULL, NULL, 1, 5, 14, NULL, NULL"))
-        Sql(String.Format(planStep, "2, 1, 'TABLE ACCESS', 'FULL', 'QP', 'EMP', NULL, 2, 3, 14, 280, 'E.SAL>0'"))
-        Sql(String.Format(planStep, "3, 1, 'INDEX', 'FULL SCAN', 'QP', 'DEPT_PK', NULL, 1, 1, 4, NULL, NULL"))
-        Sql(String.Format(cursor, "v$sql_plan_statistics_all", "0, 2, 14, 7, 2, 1500, 'OPTIMAL'"))
+        Sql("INSERT INTO v$sql_plan (address, hash_value, child_number, id, parent_id, operation, options, object_owner, object_name, optimizer, position, cost, cardinality, bytes, filter_predicates) " &
+            "SELECT decode('C0FFEE01', 'hex'), 4242, 0, * FROM (VALUES " &
+            "(0, NULL, 'SELECT STATEMENT', NULL, NULL, NULL, 'ALL_ROWS', 0, 5, NULL, NULL, NULL), " &
+            "(1, 0, 'HASH JOIN', NULL, NULL, NULL, NULL, 1, 5, 14, NULL, NULL), " &
+            "(2, 1, 'TABLE ACCESS', 'FULL', 'QP', 'EMP', NULL, 2, 3, 14, 280, 'E.SAL>0'), " &
+            "(3, 1, 'INDEX', 'FULL SCAN', 'QP', 'DEPT_PK', NULL, 1, 1, 4, NULL, NULL)) AS steps")
+        Sql("INSERT INTO v$sql_plan_statistics_all VALUES (decode('C0FFEE01', 'hex'), 4242, 0, 2, 14, 7, 2, 1500, 'OPTIMAL')")
         Sql("INSERT INTO dba_tables VALUES ('QP', 'EMP', 14, '2026-01-02 03:04:05'); INSERT INTO dba_indexes VALUES ('QP', 'DEPT_PK', 4, '2026-01-02 03:04:05')")
 
         Dim main As MainForm = Connect("queryplan", "queryplan")

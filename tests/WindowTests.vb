@@ -81,7 +81,7 @@ Public Class WindowTests
                   Sub(dialog)
                       Dim window = DirectCast(dialog, LicForm)
                       trialText = window.lbInfo.Text
-                      window.tbLicKey.Text = String.Concat(Enumerable.Repeat("6tfc5rdx4", 6))
+                      window.tbLicKey.Text = String.Concat(Enumerable.Repeat("QueryPlan", 6))
                       messages = Answering(Sub() window.btInstall.PerformClick())
                       Assert.Equal("", window.tbLicKey.Text)
                       Assert.False(window.btUninstall.Visible)
