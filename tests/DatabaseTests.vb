@@ -2,7 +2,8 @@ Imports System.Linq
 
 ''' <summary>
 ''' The jobs that talk to the stand-in server (stubs/start-db.sh must be running). Each test puts
-''' in the rows it reads. The trial allows ten Refresh clicks in a process: these take four, and one more that the test counts itself.
+''' in the rows it reads. The trial allows ten Refresh clicks in a process: these take four, and the
+''' test of that limit sets the count itself.
 ''' </summary>
 Public Class DatabaseTests
 
