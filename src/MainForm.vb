@@ -449,6 +449,7 @@ Public Class MainForm
         Dim DlgLic As LicForm
         DlgLic = New LicForm
         DlgLic.ShowDialog()
+        DlgLic.Dispose()
     End Sub
 
     Private Sub btHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btHelp.Click

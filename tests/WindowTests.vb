@@ -77,9 +77,10 @@ Public Class WindowTests
         Dim main As MainForm = Shown(Of MainForm)()
         Dim trialText As String = Nothing
         Dim messages As List(Of String) = Nothing
+        Dim window As LicForm = Nothing
         Answering(Sub() main.btLicense.PerformClick(),
                   Sub(dialog)
-                      Dim window = DirectCast(dialog, LicForm)
+                      window = DirectCast(dialog, LicForm)
                       trialText = window.lbInfo.Text
                       window.tbLicKey.Text = String.Concat(Enumerable.Repeat("QueryPlan", 6))
                       messages = Answering(Sub() window.btInstall.PerformClick())
@@ -87,6 +88,7 @@ Public Class WindowTests
                       Assert.False(window.btUninstall.Visible)
                       window.Close()
                   End Sub)
+        Assert.True(window.IsDisposed)
         main.Close()
 
         Assert.StartsWith("This is the trial version", trialText)
