@@ -19,6 +19,8 @@ Partial Public Class CursorInfo
     Private flagPlanShown As Boolean = False
     Private planForm As PlanView
     Private vExecutions As Integer = 0
+    Private vCpuTime As Long
+    Private vElapsedTime As Long
 
 
     Public Property SQLText() As String
@@ -51,7 +53,8 @@ Partial Public Class CursorInfo
 
     Public Property Fetches() As Long
         Get
-            Fetches = CLng(lbFetches.Text)
+            ' A blank label reads back as -1, the value that blanked it.
+            Fetches = If(lbFetches.Text = "", -1, CLng(lbFetches.Text))
         End Get
         Set(ByVal Value As Long)
             ' A value of -1 leaves the fetches label blank instead of showing a number.
@@ -84,27 +87,27 @@ Partial Public Class CursorInfo
         End Set
     End Property
 
-    Public Property DiskReads() As Integer
+    Public Property DiskReads() As Long
         Get
-            DiskReads = CInt(lbDiskReads.Text)
+            DiskReads = CLng(lbDiskReads.Text)
         End Get
-        Set(ByVal Value As Integer)
+        Set(ByVal Value As Long)
             lbDiskReads.Text = CStr(Value)
             ' Executions must be set before DiskReads, BufferGets, CpuTime and ElapsedTime, since
             ' the per-execution labels divide by it. With zero executions those labels keep their
-            ' previous text. CInt rounds halves to even: 7 reads over 2 runs shows 4, and 5 over 2
+            ' previous text. CLng rounds halves to even: 7 reads over 2 runs shows 4, and 5 over 2
             ' shows 2.
-            If vExecutions > 0 Then lbDiskReadsExec.Text = CInt(Value / vExecutions)
+            If vExecutions > 0 Then lbDiskReadsExec.Text = CLng(Value / vExecutions)
         End Set
     End Property
 
-    Public Property BufferGets() As Integer
+    Public Property BufferGets() As Long
         Get
-            BufferGets = CInt(lbBufferGets.Text)
+            BufferGets = CLng(lbBufferGets.Text)
         End Get
-        Set(ByVal Value As Integer)
+        Set(ByVal Value As Long)
             lbBufferGets.Text = CStr(Value)
-            If vExecutions > 0 Then lbBufferGetsExec.Text = CInt(Value / vExecutions)
+            If vExecutions > 0 Then lbBufferGetsExec.Text = CLng(Value / vExecutions)
         End Set
     End Property
 
@@ -158,9 +161,11 @@ Partial Public Class CursorInfo
 
     Public Property CpuTime() As Long
         Get
-            CpuTime = CLng(lbCpuTime.Text)
+            ' The label holds formatted text such as "1.5 ms" or blank, so the stored value is read.
+            Return vCpuTime
         End Get
         Set(ByVal Value As Long)
+            vCpuTime = Value
             lbCpuTime.Text = GTextMicros(Value)
             ' Same per-execution rule as DiskReads. The total is divided as a double and rounded
             ' to Long before formatting.
@@ -170,9 +175,10 @@ Partial Public Class CursorInfo
 
     Public Property ElapsedTime() As Long
         Get
-            ElapsedTime = CLng(lbElapsedTime.Text)
+            Return vElapsedTime
         End Get
         Set(ByVal Value As Long)
+            vElapsedTime = Value
             lbElapsedTime.Text = GTextMicros(Value)
             If vExecutions > 0 Then lbElapsedTimeExec.Text = GTextMicros(CLng(Value / vExecutions))
         End Set

@@ -52,7 +52,7 @@ Public Class MainForm
         End If
 
         datasource = tbConnString.Text
-        If datasource Is Nothing Then
+        If datasource = "" Then
             MsgBox("Please select or type a connection string.", , "Error")
             Exit Sub
         End If
@@ -397,8 +397,8 @@ Public Class MainForm
                     Col.Fetches = Oracle.CGetInt64(myReader, 3)
                     Col.Executions = Oracle.CGetInt32(myReader, 4)
                     Col.ParseCalls = Oracle.CGetInt32(myReader, 5)
-                    Col.DiskReads = Oracle.CGetInt32(myReader, 6)
-                    Col.BufferGets = Oracle.CGetInt32(myReader, 7)
+                    Col.DiskReads = Oracle.CGetInt64(myReader, 6)
+                    Col.BufferGets = Oracle.CGetInt64(myReader, 7)
                     Col.RowsProcessed = Oracle.CGetInt64(myReader, 8)
                     ' Cost and mode are shown together, e.g. 12 and ALL_ROWS give "12 (ALL_ROWS)".
                     Col.OptimizerCost = CStr(Oracle.CGetInt64(myReader, 9)) & " (" & Oracle.CGetString(myReader, 10) & ")"

@@ -15,7 +15,7 @@ Public Class PlanNode
   Public ObjectOwner As String
   Public ObjectName As String
   Public ObjectLastAnalyzed As String
-  Public ObjectNumRows As Integer
+  Public ObjectNumRows As Long
   Public Optimizer As String
   Public Position As Long
   Public Cost As Long

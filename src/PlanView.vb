@@ -134,19 +134,22 @@ Public Class PlanView
             plnStatsInfoReader = Oracle.executeQuery(sql)
 
             If Not plnStatsInfoReader Is Nothing Then
-                Do While Oracle.CRead(plnStatsInfoReader)
-                    PlanNodeId = Oracle.CGetInt32(plnStatsInfoReader, 0)
-                    ' Every ID returned here must already be in PlanTable, so this query has to
-                    ' run after the basic plan read has filled it.
-                    PlanNode = CType(PlanTable(PlanNodeId), PlanNode)
-                    PlanNode.OutputRows = Oracle.CGetInt64(plnStatsInfoReader, 1)
-                    PlanNode.CrBufferGets = Oracle.CGetInt64(plnStatsInfoReader, 2)
-                    PlanNode.DiskReads = Oracle.CGetInt64(plnStatsInfoReader, 3)
-                    PlanNode.ElapsedTime = Oracle.CGetInt64(plnStatsInfoReader, 4)
-                    PlanNode.LastExecution = Oracle.CGetString(plnStatsInfoReader, 5)
-                Loop
-                plnStatsInfoReader.Close()
-                plnStatsInfoReader.Dispose()
+                Try
+                    Do While Oracle.CRead(plnStatsInfoReader)
+                        PlanNodeId = Oracle.CGetInt32(plnStatsInfoReader, 0)
+                        ' Every ID returned here must already be in PlanTable, so this query has to
+                        ' run after the basic plan read has filled it.
+                        PlanNode = CType(PlanTable(PlanNodeId), PlanNode)
+                        PlanNode.OutputRows = Oracle.CGetInt64(plnStatsInfoReader, 1)
+                        PlanNode.CrBufferGets = Oracle.CGetInt64(plnStatsInfoReader, 2)
+                        PlanNode.DiskReads = Oracle.CGetInt64(plnStatsInfoReader, 3)
+                        PlanNode.ElapsedTime = Oracle.CGetInt64(plnStatsInfoReader, 4)
+                        PlanNode.LastExecution = Oracle.CGetString(plnStatsInfoReader, 5)
+                    Loop
+                Finally
+                    plnStatsInfoReader.Close()
+                    plnStatsInfoReader.Dispose()
+                End Try
             End If
         End If
 
@@ -161,16 +164,17 @@ Public Class PlanView
             plnExtInfoReader = Oracle.executeQuery(sql)
 
             If Not plnExtInfoReader Is Nothing Then
-                Do While Oracle.CRead(plnExtInfoReader)
-                    ExtPlanNodeId = Oracle.CGetInt32(plnExtInfoReader, 0)
-                    ExtPlanNode = CType(PlanTable(ExtPlanNodeId), PlanNode)
-                    ' Narrowing conversion: a NUM_ROWS above 2,147,483,647 raises
-                    ' OverflowException.
-                    ExtPlanNode.ObjectNumRows = CType(Oracle.CGetInt64(plnExtInfoReader, 1), Int32)
-                    ExtPlanNode.ObjectLastAnalyzed = Oracle.CGetString(plnExtInfoReader, 2)
-                Loop
-                plnExtInfoReader.Close()
-                plnExtInfoReader.Dispose()
+                Try
+                    Do While Oracle.CRead(plnExtInfoReader)
+                        ExtPlanNodeId = Oracle.CGetInt32(plnExtInfoReader, 0)
+                        ExtPlanNode = CType(PlanTable(ExtPlanNodeId), PlanNode)
+                        ExtPlanNode.ObjectNumRows = Oracle.CGetInt64(plnExtInfoReader, 1)
+                        ExtPlanNode.ObjectLastAnalyzed = Oracle.CGetString(plnExtInfoReader, 2)
+                    Loop
+                Finally
+                    plnExtInfoReader.Close()
+                    plnExtInfoReader.Dispose()
+                End Try
             End If
         End If
 
@@ -186,14 +190,17 @@ Public Class PlanView
             plnExtInfoReader = Oracle.executeQuery(sql)
 
             If Not plnExtInfoReader Is Nothing Then
-                Do While Oracle.CRead(plnExtInfoReader)
-                    ExtPlanNodeId = Oracle.CGetInt32(plnExtInfoReader, 0)
-                    ExtPlanNode = CType(PlanTable(ExtPlanNodeId), PlanNode)
-                    ExtPlanNode.ObjectNumRows = CType(Oracle.CGetInt64(plnExtInfoReader, 1), Int32)
-                    ExtPlanNode.ObjectLastAnalyzed = Oracle.CGetString(plnExtInfoReader, 2)
-                Loop
-                plnExtInfoReader.Close()
-                plnExtInfoReader.Dispose()
+                Try
+                    Do While Oracle.CRead(plnExtInfoReader)
+                        ExtPlanNodeId = Oracle.CGetInt32(plnExtInfoReader, 0)
+                        ExtPlanNode = CType(PlanTable(ExtPlanNodeId), PlanNode)
+                        ExtPlanNode.ObjectNumRows = Oracle.CGetInt64(plnExtInfoReader, 1)
+                        ExtPlanNode.ObjectLastAnalyzed = Oracle.CGetString(plnExtInfoReader, 2)
+                    Loop
+                Finally
+                    plnExtInfoReader.Close()
+                    plnExtInfoReader.Dispose()
+                End Try
             End If
         End If
 

@@ -152,7 +152,8 @@ Module RegFnc
 
         key.SetValue("u" & slotStr, rc.username)
         If savePasswd Then
-            key.SetValue("p" & slotStr, rc.password)
+            ' Kept encrypted for the current user, never as plain text.
+            key.SetValue("p" & slotStr, ProtectedData.Protect(Encoding.UTF8.GetBytes(rc.password), Nothing, DataProtectionScope.CurrentUser))
         Else
             key.DeleteValue("p" & slotStr, False)
         End If
@@ -172,7 +173,10 @@ Module RegFnc
 
         rc.username = CStr(key.GetValue("u" & slotStr))
         ' A connection saved without its password comes back with an empty one, which Save can write.
-        rc.password = CStr(key.GetValue("p" & slotStr, ""))
+        ' A password saved as plain text by an earlier version is read as it is.
+        Dim passwd As Object = key.GetValue("p" & slotStr, "")
+        If TypeOf passwd Is Byte() Then passwd = Encoding.UTF8.GetString(ProtectedData.Unprotect(CType(passwd, Byte()), Nothing, DataProtectionScope.CurrentUser))
+        rc.password = CStr(passwd)
         rc.database = CStr(key.GetValue("d" & slotStr))
         key.Close()
 

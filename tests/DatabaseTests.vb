@@ -70,7 +70,7 @@ Public Class DatabaseTests
         Dim insert As String = "INSERT INTO v$sql (sql_text, buffer_gets, executions, disk_reads, cpu_time, parsing_user_id, first_load_time) " &
                                "VALUES (@p0, @p1, 4, 12, 8000000, @p2, to_char(localtimestamp(0) - @p3::interval, 'YYYY-MM-DD/HH24:MI:SS'))"
         Sql(insert, "select 'QPTEST REFRESH' a from dual", 500, 10, "30 minutes")
-        Sql(insert, "select 'QPTEST REFRESH' b from dual", 900, 10, "10 minutes")
+        Sql(insert, "select 'QPTEST REFRESH' b from dual", 3000000000L, 10, "10 minutes")
         Sql(insert, "select 'QPTEST REFRESH' c from dual", 2000, 10, "2 hours")
         Dim choices As New ComboBox
         WhePred.LoadCombo(choices)
@@ -93,6 +93,7 @@ Public Class DatabaseTests
 
         Assert.Equal({"select 'QPTEST REFRESH' b from dual", "select 'QPTEST REFRESH' a from dual"}, shown.Select(Function(row) row.SQLText))
         Assert.Equal({"10 (POSTGRES)", "3", "2.0 s", "4"}, {shown(1).ParsingUserId, shown(1).lbDiskReadsExec.Text, shown(1).lbCpuTimeExec.Text, shown(1).lbExecutions.Text})
+        Assert.Equal("3000000000", shown(0).lbBufferGets.Text)
     End Sub
 
     <Fact>
@@ -113,7 +114,7 @@ Public Class DatabaseTests
             "(2, 1, 'TABLE ACCESS', 'FULL', 'QP', 'EMP', NULL, 2, 3, 14, 280, 'E.SAL>0'), " &
             "(3, 1, 'INDEX', 'FULL SCAN', 'QP', 'DEPT_PK', NULL, 1, 1, 4, NULL, NULL)) AS steps")
         Sql("INSERT INTO v$sql_plan_statistics_all VALUES (decode('C0FFEE01', 'hex'), 4242, 0, 2, 14, 7, 2, 1500, 'OPTIMAL')")
-        Sql("INSERT INTO dba_tables VALUES ('QP', 'EMP', 14, '2026-01-02 03:04:05'); INSERT INTO dba_indexes VALUES ('QP', 'DEPT_PK', 4, '2026-01-02 03:04:05')")
+        Sql("INSERT INTO dba_tables VALUES ('QP', 'EMP', 3000000000, '2026-01-02 03:04:05'); INSERT INTO dba_indexes VALUES ('QP', 'DEPT_PK', 4, '2026-01-02 03:04:05')")
 
         Dim main As MainForm = Connect("queryplan", "queryplan")
         Refresh(main, "upper(sql_text) like '%QPTEST PLAN%'")
@@ -137,7 +138,7 @@ Public Class DatabaseTests
         Assert.Equal("HASH JOIN Cost=5 Cardinality=14", join.Text)
         Assert.Equal({"INDEX FULL SCAN on QP.DEPT_PK Cost=1 Cardinality=4", "TABLE ACCESS FULL on QP.EMP Cost=3 Cardinality=14"},
                      join.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text))
-        Assert.Equal({"14", "7", "2", "1.5 ms", "OPTIMAL", "280", "E.SAL>0", "", "14", "2026-01-02-03:04:05"}, details)
+        Assert.Equal({"14", "7", "2", "1.5 ms", "OPTIMAL", "280", "E.SAL>0", "", "3000000000", "2026-01-02-03:04:05"}, details)
     End Sub
 
     <Fact>

@@ -32,6 +32,7 @@ Public Class RuleTests
     Public Sub CursorRowDividesTotalsByExecutions()
         Dim row As New CursorInfo With {.Executions = 2, .DiskReads = 7, .BufferGets = 5, .CpuTime = 3000000, .ElapsedTime = 3000, .Fetches = -1}
         Assert.Equal({"4", "2", "1.5 s", "1.5 ms", ""}, {row.lbDiskReadsExec.Text, row.lbBufferGetsExec.Text, row.lbCpuTimeExec.Text, row.lbElapsedTimeExec.Text, row.lbFetches.Text})
+        Assert.Equal({-1L, 3000000L, 3000L}, {row.Fetches, row.CpuTime, row.ElapsedTime})
 
         row.Executions = 0
         row.DiskReads = 9

@@ -52,6 +52,7 @@ Public Class WindowTests
             main.Close()
 
             Assert.Equal(If(savePasswords, "tiger", ""), RegFnc.getRC(1).password)
+            Assert.NotEqual(Of Object)("tiger", Microsoft.Win32.Registry.CurrentUser.OpenSubKey("SOFTWARE\GarsaNix\Query Plan\RecConn").GetValue("p01"))
             main = Shown(Of MainForm)()
             main.cbRecent.SelectedIndex = 0
             Assert.Equal({"scott", If(savePasswords, "tiger", ""), "h/ORCL"}, {main.tbUsername.Text, main.tbPassword.Text, main.tbConnString.Text})
