@@ -54,11 +54,11 @@ Partial Public Class CursorInfo
     Public Property Fetches() As Long
         Get
             ' A blank label reads back as -1, the value that blanked it.
-            Fetches = If(lbFetches.Text = "", -1, CLng(lbFetches.Text))
+            Fetches = If(lbFetches.Text = "", DB_INTEGER_NULL, CLng(lbFetches.Text))
         End Get
         Set(ByVal Value As Long)
             ' A value of -1 leaves the fetches label blank instead of showing a number.
-            If Value <> -1 Then
+            If Value <> DB_INTEGER_NULL Then
                 lbFetches.Text = CStr(Value)
             Else
                 lbFetches.Text = ""

@@ -12,7 +12,7 @@ Module GlobItems
     ''' -1 marks a missing value and shows as blank.
     ''' </summary>
     Public Function GText(ByVal value As Long) As String
-        If value = -1 Then
+        If value = DB_INTEGER_NULL Then
             Return ""
         End If
         Return value.ToString
@@ -22,7 +22,7 @@ Module GlobItems
     ''' 1,000 stays "1000".
     ''' </summary>
     Public Function GTextMicros(ByVal value As Long) As String
-        If value = -1 Then
+        If value = DB_INTEGER_NULL Then
             Return ""
         End If
         If value > 1000000 Then
@@ -41,7 +41,7 @@ Module GlobItems
     ''' "(null)" shows as blank.
     ''' </summary>
     Public Function GText(ByVal value As String) As String
-        If value = "(null)" Then
+        If value = DB_STRING_NULL Then
             Return ""
         End If
         Return value

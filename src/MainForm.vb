@@ -175,7 +175,7 @@ Public Class MainForm
 
         RegFnc.getFormPos("Main", formLocation, formSize)
         ' A height of -1 is taken to mean no stored position, and the designer defaults are kept.
-        If Not formSize.Height = -1 Then
+        If Not formSize.Height = RegFnc.REGISTRY_INTEGER_NULL Then
             Me.Location = formLocation
             Me.Size = formSize
         End If

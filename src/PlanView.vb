@@ -102,14 +102,14 @@ Public Class PlanView
                 NewPlanNode.AccessPredicates = Oracle.CGetString(plnBasicInfoReader, 15)
                 NewPlanNode.FilterPredicates = Oracle.CGetString(plnBasicInfoReader, 16)
                 'set default values for statistics if not available
-                NewPlanNode.OutputRows = -1
-                NewPlanNode.CrBufferGets = -1
-                NewPlanNode.DiskReads = -1
-                NewPlanNode.ElapsedTime = -1
-                NewPlanNode.LastExecution = "(null)"
+                NewPlanNode.OutputRows = DB_INTEGER_NULL
+                NewPlanNode.CrBufferGets = DB_INTEGER_NULL
+                NewPlanNode.DiskReads = DB_INTEGER_NULL
+                NewPlanNode.ElapsedTime = DB_INTEGER_NULL
+                NewPlanNode.LastExecution = DB_STRING_NULL
                 'set default values for object statistics if not available
-                NewPlanNode.ObjectNumRows = -1
-                NewPlanNode.ObjectLastAnalyzed = "(null)"
+                NewPlanNode.ObjectNumRows = DB_INTEGER_NULL
+                NewPlanNode.ObjectLastAnalyzed = DB_STRING_NULL
                 ' Plan IDs must be unique per child cursor, because Hashtable.Add throws on a
                 ' duplicate key. Keys are boxed Integers, so later lookups must also pass an
                 ' Integer or they find nothing.
@@ -220,7 +220,7 @@ Public Class PlanView
             ' PlanTable.
             For Each currNodeEnum In PlanTable
                 ExtPlanNode = CType(currNodeEnum.Value, PlanNode)
-                If ExtPlanNode.ParentId <> -1 Then
+                If ExtPlanNode.ParentId <> DB_INTEGER_NULL Then
                     PlanNode = CType(PlanTable(ExtPlanNode.ParentId), PlanNode)
                     PlanNode.addChild(ExtPlanNode.Position, ExtPlanNode)
                 Else
