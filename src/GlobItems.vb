@@ -26,13 +26,9 @@ Module GlobItems
             Return ""
         End If
         If value > 1000000 Then
-            Dim tx As Double = value
-            tx = tx / 1000000
-            Return Format(tx, "0.0#") & " s"
+            Return Format(value / 1000000, "0.0#") & " s"
         ElseIf value > 1000 Then
-            Dim tx As Double = value
-            tx = tx / 1000
-            Return Format(tx, "0.0#") & " ms"
+            Return Format(value / 1000, "0.0#") & " ms"
         Else
             Return value.ToString
         End If

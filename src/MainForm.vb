@@ -87,7 +87,6 @@ Public Class MainForm
         Me.Cursor = Cursors.Arrow
 
         If Oracle.isOpen Then
-            Me.Cursor = Cursors.Arrow
             GlobItems.ConnectedUser = tbUsername.Text.ToUpper
             gbConnection.Visible = False
             gbRecentOpt.Visible = False
@@ -222,7 +221,6 @@ Public Class MainForm
     Private Sub cbRecent_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbRecent.SelectedIndexChanged
         If cbRecent.SelectedIndex <> -1 Then
             Dim rc As RecConn
-            Dim i As Integer
 
             ' The combo box is filled only with RecConn items, so the selected item converts to
             ' RecConn.
@@ -234,7 +232,6 @@ Public Class MainForm
                 tbPassword.Text = ""
             End If
 
-            i = 0
             tbConnString.Text = rc.database
 
         End If

@@ -86,7 +86,6 @@ Module Oracle
   ' Execute the given scalar query, check the result
   ' ================================================================================
   Public Function testQuery(ByRef qry As String) As Boolean
-    Dim oResult As OracleString
 
     testQuery = False
     If flagConnected Then
@@ -99,7 +98,7 @@ Module Oracle
       Try
         ' Only success matters here: the value is discarded, and any error returns False without a
         ' message.
-        oResult = oCommand.ExecuteOracleScalar
+        oCommand.ExecuteOracleScalar()
         testQuery = True
       Catch ex As Exception
         testQuery = False

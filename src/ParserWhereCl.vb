@@ -59,12 +59,10 @@ Public Class WhePred
         ' Add to the combo an item for each user.
         If ListOfUsers IsNot Nothing Then
             Dim e As DictionaryEntry
-            ' Each key must convert to an integer, or CInt throws. If ListOfUsers is Nothing, no
-            ' user items are added.
             Dim n As System.Collections.IDictionaryEnumerator = ListOfUsers.GetEnumerator
             While (n.MoveNext)
                 e = n.Current
-                cbo.Items.Add(New WhePred("parsed by user " & CStr(e.Value), "parsing_user_id = " & CStr(CInt(e.Key))))
+                cbo.Items.Add(New WhePred("parsed by user " & CStr(e.Value), "parsing_user_id = " & CStr(e.Key)))
             End While
         End If
     End Sub

@@ -32,7 +32,7 @@ Module RecConnList
         For i = 1 To rcMaxSize
             rc = RegFnc.getRC(i)
             If rc.database IsNot Nothing Then
-                rcList.Add(RegFnc.getRC(i))
+                rcList.Add(rc)
             End If
         Next
     End Sub
