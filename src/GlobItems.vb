@@ -44,7 +44,7 @@ Module GlobItems
     End Function
     Public ConnectedUser As String
     Public Function ViewMissingText(ByVal view As String, _
-                                      ByVal what As String)
+                                      ByVal what As String) As String
         Return "The " + what + " could not be retrieved " + _
                   "because the " + view + _
                   " dynamic performance view is not visible " + _

@@ -116,7 +116,7 @@ Public Class LicForm
         RegFnc.saveLicense("")
     End Sub
 
-    Private Sub lbBanner2_LinkClicked( _
+    Private Sub lbBannerLink_LinkClicked( _
         ByVal sender As System.Object, _
         ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) _
         Handles lbBannerLink.LinkClicked

@@ -43,7 +43,7 @@ Public Class MainForm
     Private Sub btConnect_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btConnect.Click
         Dim datasource As String
         Dim DBName As String
-        Dim NewConnCreated As Boolean
+        Dim ViewsAvailable As Boolean
 
         ' Only the local date is known before connecting, so only that date is checked here.
         If License.checkH(Today) = 0 Then
@@ -73,7 +73,7 @@ Public Class MainForm
 
         ' CheckViews runs even if the connection failed. A False result shows the ViewMiss dialog,
         ' but only after a successful connect.
-        NewConnCreated = GlobItems.CheckViews()
+        ViewsAvailable = GlobItems.CheckViews()
 
         If Oracle.isOpen Then
             ' This date is kept for the second license check in btRefresh_Click. When not
@@ -100,7 +100,7 @@ Public Class MainForm
             btDisconnect.Top = 4
             lbConnInfo.Top = 4
             lbConnInfo.Text = "Connected to " & DBName & " with user " & tbUsername.Text
-            If Not NewConnCreated Then
+            If Not ViewsAvailable Then
                 Dim DlgViewMiss As ViewMiss
                 DlgViewMiss = New ViewMiss
                 DlgViewMiss.ShowDialog()

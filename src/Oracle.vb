@@ -172,9 +172,8 @@ Module Oracle
   ' ================================================================================
   ' let the user know if we got a connection
   ' ================================================================================
-  Public Function isOpen()
+  Public Function isOpen() As Boolean
 
-    ' No return type is declared, so the Boolean comes back as an Object.
     isOpen = flagConnected
 
   End Function

@@ -2,16 +2,16 @@
 ''' A filter with its description and WHERE condition.
 ''' </summary>
 Public Class WhePred
-    Public niDescription As String
-    Public niClause As String
+    Public Description As String
+    Public Clause As String
     ' -------------------------------------------------------------------------
     Public Overrides Function ToString() As String
-        Return niDescription
+        Return Description
     End Function
     ' -------------------------------------------------------------------------
     Public Sub New(ByVal d As String, ByVal c As String)
-        niDescription = d
-        niClause = c
+        Description = d
+        Clause = c
     End Sub
     ' -------------------------------------------------------------------------
     ' -------------------------------------------------------------------------
@@ -71,16 +71,16 @@ End Class
 ' -------------------------------------------------------------------------
 ' -------------------------------------------------------------------------
 Public Class WheOrder
-    Public niDescription As String
-    Public niClause As String
+    Public Description As String
+    Public Clause As String
     ' -------------------------------------------------------------------------
     Public Overrides Function ToString() As String
-        Return niDescription
+        Return Description
     End Function
     ' -------------------------------------------------------------------------
     Public Sub New(ByVal d As String, ByVal c As String)
-        niDescription = d
-        niClause = c
+        Description = d
+        Clause = c
     End Sub
     ' -------------------------------------------------------------------------
     Public Shared Sub LoadCombo(ByRef cbo As ComboBox)

@@ -28,7 +28,7 @@ Public Class WheForm
             ' Each kept predicate is prefixed with " AND ", so two picks give "1=1 AND a=1 AND
             ' b=2"; dropping the first 8 characters ("1=1 AND ") leaves "a=1 AND b=2". Items
             ' reading "N/A" and empty combos add nothing.
-            If pred.niClause <> "N/A" Then theWhereClause = theWhereClause & " AND " & pred.niClause
+            If pred.Clause <> "N/A" Then theWhereClause = theWhereClause & " AND " & pred.Clause
 
         End If
     End Sub
@@ -40,8 +40,8 @@ Public Class WheForm
     Private Sub appendOrder(ByVal cbo As ComboBox, ByVal cb As CheckBox)
         If cbo.SelectedIndex <> -1 Then
             Dim orderItem As WheOrder = cbo.SelectedItem
-            If orderItem.niClause <> "N/A" Then
-                theOrderClause = theOrderClause & "," & orderItem.niClause
+            If orderItem.Clause <> "N/A" Then
+                theOrderClause = theOrderClause & "," & orderItem.Clause
                 ' A DESC tick counts only when a column is chosen.
                 If cb.Checked Then
                     theOrderClause = theOrderClause & " DESC"

@@ -74,7 +74,7 @@ Public Class DatabaseTests
         Sql(insert, "select 'QPTEST REFRESH' c from dual", 2000, 10, "2 hours")
         Dim choices As New ComboBox
         WhePred.LoadCombo(choices)
-        Dim lastHour As String = choices.Items.Cast(Of WhePred).Single(Function(p) p.niDescription = "parsed after 1 hour ago").niClause
+        Dim lastHour As String = choices.Items.Cast(Of WhePred).Single(Function(p) p.Description = "parsed after 1 hour ago").Clause
 
         Dim main As MainForm = Connect("queryplan", "queryplan")
         Refresh(main, "upper(sql_text) like '%QPTEST REFRESH%' AND " & lastHour & " order by buffer_gets desc")
